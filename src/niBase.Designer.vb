@@ -1,0 +1,48 @@
+Option Strict On
+Option Explicit On
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class niBase
+  Inherits System.Windows.Forms.Form
+
+  'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    Try
+      If disposing AndAlso components IsNot Nothing Then
+        components.Dispose()
+      End If
+    Finally
+      MyBase.Dispose(disposing)
+    End Try
+  End Sub
+
+  'Windows フォーム デザイナーで必要です。
+  Private components As System.ComponentModel.IContainer
+
+  'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+  'Windows フォーム デザイナーを使用して変更できます。  
+  'コード エディターを使って変更しないでください。
+  <System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    Me.components = New System.ComponentModel.Container()
+    Me.niTaskTray = New System.Windows.Forms.NotifyIcon(Me.components)
+    Me.SuspendLayout()
+    '
+    'niTaskTray
+    '
+    Me.niTaskTray.Visible = True
+    '
+    'niBase
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(284, 262)
+    Me.Name = "niBase"
+    Me.ResumeLayout(False)
+
+  End Sub
+
+  ''' <summary>タスクトレイコンポーネント</summary>
+  Private WithEvents niTaskTray As NotifyIcon
+End Class
