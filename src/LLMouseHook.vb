@@ -29,6 +29,12 @@ Public Class LLMouseHook
 
     Private _Enabled As Boolean = False
 
+    ''' <summary>
+    ''' The installing thread's context. Windows calls the hook on that thread; a call from another
+    ''' thread (the stand-in of stubs/win32 polls on its own) is handed over to it.
+    ''' </summary>
+    Private _context As Threading.SynchronizationContext
+
     <DllImport("Kernel32", SetLastError:=True)> _
     Private Shared Function GetModuleHandle(ByVal moduleName As String) As IntPtr
     End Function
@@ -121,6 +127,7 @@ Public Class LLMouseHook
 
     Private Sub AddHook()
         If hhk <> IntPtr.Zero Then Return
+        _context = Threading.SynchronizationContext.Current
         ' Thread id 0 makes the hook global. Callbacks run on this installing thread, which needs
         ' a message loop.
         hhk = SetWindowsHookEx(WH_MOUSE_LL, lowLevelMouseHookProc, GetModuleHandle(Process.GetCurrentProcess().MainModule.ModuleName), 0)
@@ -139,29 +146,38 @@ Public Class LLMouseHook
         ' never swallowed.
         If code = HC_ACTION Then
             Dim mouseHookStruct As MSLLHOOKSTRUCT = Marshal.PtrToStructure(lParam, GetType(MSLLHOOKSTRUCT))
-            Select Case wParam.ToInt32()
-                Case WM_MOUSEWHEEL
-                    OnMouseWheel(New MouseEventArgs(Windows.Forms.MouseButtons.None, 0, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, HighValue(mouseHookStruct.mouseData)))
-                Case WM_MOUSEMOVE
-                    ' Clicks is 0 for move and wheel and 1 for button events. X-button and
-                    ' double-click messages raise nothing.
-                    OnMouseMove(New MouseEventArgs(Windows.Forms.MouseButtons.None, 0, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_LBUTTONDOWN
-                    OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_RBUTTONDOWN
-                    OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Right, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_MBUTTONDOWN
-                    OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Middle, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_LBUTTONUP
-                    OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_RBUTTONUP
-                    OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Right, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-                Case WM_MBUTTONUP
-                    OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Middle, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
-            End Select
+            Dim msg As Integer = wParam.ToInt32()
+            If _context IsNot Nothing AndAlso Threading.SynchronizationContext.Current IsNot _context Then
+                _context.Post(Sub() RaiseMouseEvent(msg, mouseHookStruct), Nothing)
+            Else
+                RaiseMouseEvent(msg, mouseHookStruct)
+            End If
         End If
         Return CallNextHookEx(hhk, code, wParam, lParam)
     End Function
+
+    Private Sub RaiseMouseEvent(ByVal msg As Integer, ByVal mouseHookStruct As MSLLHOOKSTRUCT)
+        Select Case msg
+            Case WM_MOUSEWHEEL
+                OnMouseWheel(New MouseEventArgs(Windows.Forms.MouseButtons.None, 0, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, HighValue(mouseHookStruct.mouseData)))
+            Case WM_MOUSEMOVE
+                ' Clicks is 0 for move and wheel and 1 for button events. X-button and
+                ' double-click messages raise nothing.
+                OnMouseMove(New MouseEventArgs(Windows.Forms.MouseButtons.None, 0, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_LBUTTONDOWN
+                OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_RBUTTONDOWN
+                OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Right, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_MBUTTONDOWN
+                OnMouseDown(New MouseEventArgs(Windows.Forms.MouseButtons.Middle, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_LBUTTONUP
+                OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_RBUTTONUP
+                OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Right, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+            Case WM_MBUTTONUP
+                OnMouseUp(New MouseEventArgs(Windows.Forms.MouseButtons.Middle, 1, mouseHookStruct.pt.X, mouseHookStruct.pt.Y, 0))
+        End Select
+    End Sub
 
     Private Function HighValue(ByVal value As Int32) As Int16
         ' The arithmetic shift keeps the sign of the high word. &HFF880000 gives -120 and

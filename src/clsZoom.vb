@@ -12,7 +12,7 @@ Public Class clsZoom
     Private _interpolationMode As InterpolationMode
     Private _mesh As Boolean
     Private _zcm As clsConfigZoomColorFilter
-    Private _ia As ImageAttributes
+    Private _ia As New ImageAttributes
 
     Public Overridable Property Zoom() As Integer
         Get

@@ -14,6 +14,7 @@ Public Class clsZoomMan
         End Get
         Set(ByVal value As Boolean)
             _follow = value
+            _fzm.Follow = value
 
             ' _follow is already updated, so this reads the newly selected form's visibility,
             ' applies it to that form, and hides the other.

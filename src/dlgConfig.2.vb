@@ -189,12 +189,12 @@ Partial Public Class dlgConfig
     '　表示文字列指定
     '-----------------------------------------------------------
     Private Sub cboCBackground_Format(sender As Object, e As ListControlConvertEventArgs) Handles cboCBackground.Format
-        ' Combo items must be EnmCBackgroud values or DirectCast throws. Members not listed here
+        ' Combo items must be CrossBackgroundType values or DirectCast throws. Members not listed here
         ' keep the default text.
-        Select Case DirectCast(e.ListItem, EnmCBackgroud)
-            Case EnmCBackgroud.Color
+        Select Case DirectCast(e.ListItem, clsConfig.CrossBackgroundType)
+            Case clsConfig.CrossBackgroundType.Color
                 e.Value = "色"
-            Case EnmCBackgroud.Image
+            Case clsConfig.CrossBackgroundType.Image
                 e.Value = STR_CBO_TYPE_BG_IMAGE
         End Select
     End Sub
@@ -288,15 +288,6 @@ Partial Public Class dlgConfig
 #End Region
 
 #Region "透過度"
-
-    '-----------------------------------------------------------
-    '　透過度トラックバー
-    '-----------------------------------------------------------
-    Private Sub tbTOpacity_Scroll(sender As System.Object, e As System.EventArgs) Handles tbTOpacity.Scroll
-        ' Scroll is raised only by mouse or keyboard movement, not by setting Value, so code that
-        ' sets the value must update this label itself.
-        lblTOpacity.Text = Me.tbTOpacity.Value.ToString(STR_FMT_OPACITY)
-    End Sub
 
 #End Region
 

@@ -165,7 +165,7 @@ Partial Public Class dlgConfig
         ' The reset applies only when the custom entry is selected. It rewrites the text boxes
         ' from E's matrix and leaves the item's own matrix untouched until the next save parses
         ' the boxes.
-        If cnf IsNot Nothing AndAlso cnf.Id = clsColorFilterCollection.CUST_ID Then
+        If cnf IsNot Nothing AndAlso cnf.Id = clsColorFilterCollection.PRESET_CUSTOM Then
             SetConfigZoomColorMatrix(clsColorFilterCollection.E.Matrix)
         End If
     End Sub
@@ -456,7 +456,7 @@ Partial Public Class dlgConfig
             If cf.Id = cnf.Id Then
                 ' Only the custom entry takes the saved matrix. The preset entries keep their own
                 ' matrices.
-                If cf.Id = clsColorFilterCollection.CUST_ID Then
+                If cf.Id = clsColorFilterCollection.PRESET_CUSTOM Then
                     cf.Matrix = cnf.Matrix
                 End If
                 cboLCPreset.SelectedItem = cf
@@ -743,7 +743,7 @@ Partial Public Class dlgConfig
             ' to E.
             Dim cf As clsConfigZoomColorFilter = DirectCast(cboLCPreset.SelectedItem, clsConfigZoomColorFilter)
             If cf IsNot Nothing Then
-                If cf.Id = clsColorFilterCollection.CUST_ID Then
+                If cf.Id = clsColorFilterCollection.PRESET_CUSTOM Then
                     For row As Integer = 0 To 4
                         For col As Integer = 0 To 4
                             ' Single.TryParse sets the cell to 0 when the text does not parse, so

@@ -99,7 +99,7 @@ Partial Public Class frmCusor
     ''' 全てのスクリーンを覆う表示領域
     ''' </summary>
     ''' <remarks></remarks>
-    Private _screenBounds As Rectangle
+    Private _screenBounds As Rectangle = clsCommon.GetTotalScreenRect()
 
     ''' <summary>
     ''' Both axes go through CursorX and CursorY, X first, so a subclass override of either one
@@ -195,11 +195,11 @@ Partial Public Class frmCusor
         End Get
     End Property
 
-    Private Sub frmCusor_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCusor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.CursorPos = Cursor.Position
     End Sub
 
-    Private Sub frmCusor_GlobalMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frmCusor_GlobalMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.GlobalMouseMove
         Me.CursorPos = e.Location
         ' With the move and size flags set, the zero position and size are ignored. The window
         ' only comes to the top of the z-order and does not take focus, so it stays above windows

@@ -158,13 +158,13 @@ Partial Public Class frmFollow
     Private _curpos As Point
 
 
-    Private Sub frmFollow_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmFollow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' _curpos is set before Location because Left and Top pick the screen from it.
         _curpos = Cursor.Position
         Me.Location = _curpos
     End Sub
 
-    Private Sub frmFollow_GlobalMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frmFollow_GlobalMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.GlobalMouseMove
         ' The position is kept even when not following, so Left and Top always pick the cursor's
         ' screen.
         _curpos = e.Location

@@ -12,6 +12,7 @@ Public Class frmLayerTrans
     Private Const WS_EX_TRANSPARENT As Integer = &H20
     Private Const WS_EX_LAYERED As Integer = &H80000
     Private Const WS_EX_NOACTIVATE As Integer = &H8000000
+    Private Const WS_EX_DLGMODALFRAME As Integer = &H1
     Private Const LWA_COLORKEY As Integer = 1
     Private Const LWA_ALPHA As Integer = 2
 
@@ -83,10 +84,11 @@ Public Class frmLayerTrans
             Dim cp As CreateParams = MyBase.CreateParams
 
             ' Layered plus transparent makes clicks fall through; no-activate keeps focus on the
-            ' application under the cursor.
+            ' application under the cursor. ShowIcon = False adds a modal frame, which Mono draws as
+            ' a border around the overlay, so it is taken off.
             If Me.DesignMode = False Then
-                cp.ExStyle = cp.ExStyle Or WS_EX_LAYERED Or WS_EX_TRANSPARENT _
-                             Or WS_EX_NOACTIVATE
+                cp.ExStyle = (cp.ExStyle Or WS_EX_LAYERED Or WS_EX_TRANSPARENT _
+                             Or WS_EX_NOACTIVATE) And Not WS_EX_DLGMODALFRAME
             End If
 
             Return cp

@@ -1,0 +1,21 @@
+Option Strict On
+Option Explicit On
+
+
+''' <summary>
+''' 色変換: one preset of clsColorFilterCollection, or the user's custom matrix.
+''' </summary>
+<Serializable()> Public Class clsConfigZoomColorFilter
+  Public Id As Integer                    ' プリセット番号 (PRESET_*)
+  Public Name As String                   ' 表示名
+  Public Matrix As Single()()             ' 色変換行列 (5 x 5)
+
+  ''' <summary>
+  ''' Matrix as the ColorMatrix that ImageAttributes takes, built anew on each read.
+  ''' </summary>
+  Public ReadOnly Property SDICMatrix As Imaging.ColorMatrix
+    Get
+      Return New Imaging.ColorMatrix(Matrix)
+    End Get
+  End Property
+End Class
