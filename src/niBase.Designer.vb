@@ -9,7 +9,10 @@ Partial Class niBase
   <System.Diagnostics.DebuggerNonUserCode()> _
   Protected Overrides Sub Dispose(ByVal disposing As Boolean)
     Try
+      ' Mono's NotifyIcon does not join the container it is given, so it is disposed by name.
+      If disposing Then niTaskTray.Dispose()
       If disposing AndAlso components IsNot Nothing Then
+
         components.Dispose()
       End If
     Finally

@@ -1,0 +1,72 @@
+''' <summary>
+''' The tray program as My.Application starts it: frmMain loads the settings file and places the
+''' overlays, and its hotkeys toggle them.
+''' </summary>
+Public Class MainTests
+
+    Private Shared Function VisibleLines() As List(Of frmCusor)
+        Return Application.OpenForms.OfType(Of frmCusor)().Where(Function(f) f.Visible).ToList()
+    End Function
+
+    <Fact>
+    Public Sub FirstStartShowsTheDefaultCrosshairAndExitClosesIt()
+        FreshSettingsFile()
+        UseFormsContext()
+        XDo("mousemove 300 200")
+        Dim main As New frmMain
+        main.Show()
+        Assert.True(PumpUntil(Function() VisibleLines().Count = 2))
+        Assert.Contains(VisibleLines(), Function(f) TypeOf f Is frmVertical AndAlso f.Left = 301 AndAlso f.Height = 768 AndAlso f.BackColor = Color.Red)
+        Assert.Contains(VisibleLines(), Function(f) TypeOf f Is frmHorizontal AndAlso f.Top = 201 AndAlso f.Width = 1024)
+
+        Detach()
+        main.Close()
+        Assert.Empty(Application.OpenForms.OfType(Of frmCusor)())
+    End Sub
+
+    <Fact>
+    Public Sub SettingsFileThatIsNotXmlStartsOnTheDefaultsAndIsLeftAsItIs()
+        Dim fname As String = FreshSettingsFile()
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(fname))
+        IO.File.WriteAllText(fname, "not xml")
+        UseFormsContext()
+        Dim main As New frmMain
+        main.Show()
+        Assert.True(PumpUntil(Function() VisibleLines().Count = 2))
+        Detach()
+        main.Close()
+        Assert.Equal("not xml", IO.File.ReadAllText(fname))
+    End Sub
+
+    <Fact>
+    Public Sub SavedSettingsAreUsedAtStartAndHotkeysToggleTheirFeature()
+        Dim cnf As New clsConfig
+        With cnf
+            .Lines.TypeDisp = clsCommon.CLINE_VERTICAL
+            .Lines.HotKey = New clsConfigHotKeyData With {.Enabled = True, .Modifiers = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, .VKey = Keys.D1}
+            .Tip.HotKey = New clsConfigHotKeyData With {.Enabled = True, .Modifiers = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, .VKey = Keys.D2}
+            .Lupe.HotKey = New clsConfigHotKeyData With {.Enabled = True, .Modifiers = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, .VKey = Keys.D3}
+            .HotKeysEnabled = True
+        End With
+        Assert.True(New clsXmlFile(Of clsConfig)(FreshSettingsFile(), cnf).Save())
+        UseFormsContext()
+        Dim main As New frmMain
+        main.Show()
+        Dim tip As frmToolTip = Application.OpenForms.OfType(Of frmToolTip)().Single()
+        Assert.True(PumpUntil(Function() VisibleLines().Count = 1 AndAlso TypeOf VisibleLines()(0) Is frmVertical))
+
+        XDo("key ctrl+alt+1")
+        Assert.True(PumpUntil(Function() VisibleLines().Count = 0))
+        XDo("key ctrl+alt+2")
+        Assert.True(PumpUntil(Function() Not tip.Visible))
+        ' The magnifier is off, so its key does nothing.
+        XDo("key ctrl+alt+3")
+        XDo("key ctrl+alt+1")
+        Assert.True(PumpUntil(Function() VisibleLines().Count = 1))
+        Assert.Empty(Application.OpenForms.OfType(Of frmFollowZoom)().Where(Function(f) f.Visible))
+
+        Detach()
+        main.Close()
+    End Sub
+
+End Class

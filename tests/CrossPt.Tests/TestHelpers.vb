@@ -1,0 +1,81 @@
+Imports System.Threading
+
+' The forms share one X display, one settings file and the shared mouse hook: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program as a user would: xdotool moves the pointer and presses keys, and the
+''' current thread's message loop is pumped while the test waits for the result.
+''' </summary>
+Module TestHelpers
+
+    ''' <summary>
+    ''' Hook calls from the stand-in's thread are handed to this context, as Application.Run has it.
+    ''' </summary>
+    Public Sub UseFormsContext()
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+    End Sub
+
+    Public Sub XDo(ByVal args As String)
+        Using p As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Pumps messages until done() holds or two seconds pass; returns done().
+    ''' </summary>
+    Public Function PumpUntil(ByVal done As Func(Of Boolean)) As Boolean
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do Until done() OrElse sw.ElapsedMilliseconds > 2000
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+        Return done()
+    End Function
+
+    ''' <summary>
+    ''' Forms stay subscribed to the shared hook after they close, as in the program, where they live
+    ''' until it ends; a test switches their events off before it closes them.
+    ''' </summary>
+    Public Sub Detach(ByVal ParamArray forms As frmMouseHook())
+        For Each f As frmMouseHook In forms.Concat(Application.OpenForms.OfType(Of frmMouseHook)())
+            f.GlobalMouseEventEnabled = False
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The settings file of this run, removed: the test command points the application data
+    ''' folder (XDG_CONFIG_HOME) at a temporary one, so no user's settings are touched.
+    ''' </summary>
+    Public Function FreshSettingsFile() As String
+        Dim dir As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Assert.False(String.IsNullOrEmpty(dir), "XDG_CONFIG_HOME must name a temporary folder (README)")
+        Assert.StartsWith(dir, clsConfig.FileName)
+        IO.File.Delete(clsConfig.FileName)
+        Return clsConfig.FileName
+    End Function
+
+    ''' <summary>
+    ''' Closes the next message box shown on this thread and returns its text.
+    ''' </summary>
+    Public Function CloseNextMessageBox(ByVal action As Action) As String
+        Dim text As String = Nothing
+        Using t As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.GetType().Name.Contains("MessageBox") Then
+                                           text = String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text
+                                           f.Close()
+                                           t.Stop()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return text
+    End Function
+
+End Module
