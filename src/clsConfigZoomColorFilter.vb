@@ -11,11 +11,19 @@ Option Explicit On
   Public Matrix As Single()()             ' 色変換行列 (5 x 5)
 
   ''' <summary>
-  ''' Matrix as the ColorMatrix that ImageAttributes takes, built anew on each read.
+  ''' Matrix as the ColorMatrix that ImageAttributes takes, built anew on each read. Matrix holds
+  ''' one output channel a row (R' = ..., as the dialog shows it); ColorMatrix holds one a column.
   ''' </summary>
   Public ReadOnly Property SDICMatrix As Imaging.ColorMatrix
     Get
-      Return New Imaging.ColorMatrix(Matrix)
+      Dim cm As New Imaging.ColorMatrix
+      For row As Integer = 0 To 4
+        For col As Integer = 0 To 4
+          cm(col, row) = Matrix(row)(col)
+        Next
+      Next
+      Return cm
     End Get
   End Property
+
 End Class
