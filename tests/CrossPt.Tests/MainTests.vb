@@ -69,4 +69,18 @@ Public Class MainTests
         main.Close()
     End Sub
 
+    <Fact>
+    Public Sub TrayMenuOpensTheAboutBoxAndTheSettingsDialog()
+        FreshSettingsFile()
+        UseFormsContext()
+        Dim main As New frmMain
+        main.Show()
+        Dim about As String = CloseNextForm(Function(f) TypeOf f Is dlgAboutMe, AddressOf main.tsmiAboutBox.PerformClick)
+        Assert.EndsWith("のバージョン情報", about)
+        Dim config As String = CloseNextForm(Function(f) TypeOf f Is dlgConfig, AddressOf main.tsmiConfig.PerformClick)
+        Assert.Equal("CrossPtの設定", config)
+        Detach()
+        main.Close()
+    End Sub
+
 End Class

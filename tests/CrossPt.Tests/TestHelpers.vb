@@ -57,25 +57,28 @@ Module TestHelpers
     End Function
 
     ''' <summary>
-    ''' Closes the next message box shown on this thread and returns its text.
+    ''' Runs action, which shows a modal form; the first open form that found() picks is closed
+    ''' once it shows, and returned with its caption read.
     ''' </summary>
-    Public Function CloseNextMessageBox(ByVal action As Action) As String
+    Public Function CloseNextForm(ByVal found As Func(Of Form, Boolean), ByVal action As Action) As String
         Dim text As String = Nothing
         Using t As New Windows.Forms.Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType().Name.Contains("MessageBox") Then
-                                           text = String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & f.Text
-                                           f.Close()
-                                           t.Stop()
-                                           Exit For
-                                       End If
-                                   Next
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(found)
+                                   If f IsNot Nothing Then
+                                       t.Stop()
+                                       text = f.Text
+                                       f.Close()
+                                   End If
                                End Sub
             t.Start()
             action()
         End Using
         Return text
+    End Function
+
+    Public Function CloseNextMessageBox(ByVal action As Action) As String
+        Return CloseNextForm(Function(f) f.GetType().Name.Contains("MessageBox"), action)
     End Function
 
 End Module

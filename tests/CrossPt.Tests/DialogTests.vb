@@ -1,0 +1,113 @@
+''' <summary>
+''' The settings dialog, the image preview and the controls the dialog is built of.
+''' </summary>
+Public Class DialogTests
+
+    <Fact>
+    Public Sub DialogShowsTheSettingsAndOkSavesWhatWasChanged()
+        Dim file As New clsXmlFile(Of clsConfig)(New clsConfig)
+        Using dlg As New dlgConfig With {.Config = file}
+            dlg.Show()
+            Assert.Equal("CrossPtの設定", dlg.Text)
+            Assert.True(dlg.radCVCross.Checked)
+            Assert.Equal("FF0000", dlg.clCBCVColor.Text)
+            Assert.Equal("{0}, {1}", dlg.txtTFNormal.Text)
+
+            dlg.radCVVertical.Checked = True
+            dlg.clCBCVColor.Value = Color.Blue
+            dlg.cboLCPreset.SelectedItem = clsColorFilterCollection.Monochrome
+            dlg.chkGHotkey.Checked = True
+            dlg.chkHCursor.Checked = True
+            dlg.cboHCModi.SelectedItem = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT
+            dlg.cboHCVKey.SelectedItem = CInt(Keys.D1)
+            dlg.OK_Button.PerformClick()
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+        With file.Item
+            Assert.Equal(clsCommon.CLINE_VERTICAL, .Lines.TypeDisp)
+            Assert.Equal(Color.Blue, .Lines.Vert.BackColor)
+            Assert.Equal(clsColorFilterCollection.PRESET_MONOCHROME, .Lupe.ColorFilter.Id)
+            Assert.True(.HotKeysEnabled)
+            Assert.Equal(CInt(Keys.D1), .Lines.HotKey.VKey)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub ChecksShowTheirMessageAndKeepTheDialogOpenWithTheSettingsUntouched()
+        Dim file As New clsXmlFile(Of clsConfig)(New clsConfig)
+        Using dlg As New dlgConfig With {.Config = file}
+            dlg.Show()
+            ' Two features on the same keys.
+            dlg.chkHCursor.Checked = True
+            dlg.chkHToolTip.Checked = True
+            For Each cbo As ComboBox In {dlg.cboHCModi, dlg.cboHTModi}
+                cbo.SelectedItem = clsConfigHotKeyData.MOD_ALT
+            Next
+            For Each cbo As ComboBox In {dlg.cboHCVKey, dlg.cboHTVKey}
+                cbo.SelectedItem = CInt(Keys.A)
+            Next
+            Assert.Equal(clsCommon.ApplicationName, CloseNextMessageBox(AddressOf dlg.OK_Button.PerformClick))
+            Assert.True(dlg.Visible)
+            Assert.Same(dlg.tpHotkey, dlg.tabctrlConfig.SelectedTab)
+
+            ' A custom matrix cell that is not a number.
+            dlg.chkHToolTip.Checked = False
+            dlg.cboLCPreset.SelectedItem = clsColorFilterCollection.Custom
+            dlg.txtLCMat22.Text = "-"
+            Assert.Equal(clsCommon.ApplicationName, CloseNextMessageBox(AddressOf dlg.OK_Button.PerformClick))
+            Assert.Same(dlg.tpLupe, dlg.tabctrlConfig.SelectedTab)
+
+            ' A line with no background colour.
+            dlg.txtLCMat22.Text = "1"
+            dlg.clCBCHColor.Value = Color.Empty
+            Assert.Equal(clsCommon.ApplicationName, CloseNextMessageBox(AddressOf dlg.OK_Button.PerformClick))
+            Assert.Same(dlg.tpCursor, dlg.tabctrlConfig.SelectedTab)
+            Assert.True(dlg.Visible)
+            Assert.False(file.Item.Lines.HotKey.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PreviewOkWithNoClickPicksAColourTheImageDoesNotUse()
+        Dim fname As String = IO.Path.GetTempFileName()
+        Using img As New Bitmap(2, 1)
+            img.SetPixel(0, 0, Color.Black)
+            img.SetPixel(1, 0, Color.FromArgb(0, 0, 1))
+            img.Save(fname, Imaging.ImageFormat.Png)
+        End Using
+        Using dlg As New dlgPreview
+            AddHandler dlg.Shown, Sub() dlg.OK_Button.PerformClick()
+            Assert.Equal(Color.FromArgb(0, 0, 2).ToArgb(), dlg.PreviewDialog(fname).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColorLabelShowsItsValueAsHexAndKeepsEmpty()
+        Using cl As New ColorLabel
+            cl.Value = Color.FromArgb(1, 171, 205)
+            Assert.Equal("01ABCD", cl.Text)
+            Assert.Equal(cl.Value, cl.BackColor)
+            cl.Value = Color.Empty
+            Assert.True(cl.Value.IsEmpty)
+            Assert.Equal("", cl.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NumericTextBoxTakesOnlyWhatANumberNeeds()
+        Dim onKeyPress As Reflection.MethodInfo = GetType(NumericTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using tb As New NumericTextBox
+            For Each c As Char In "0123456789-." & ChrW(8)
+                Dim e As New KeyPressEventArgs(c)
+                onKeyPress.Invoke(tb, {e})
+                Assert.False(e.Handled, c)
+            Next
+            For Each c As Char In "a,e "
+                Dim e As New KeyPressEventArgs(c)
+                onKeyPress.Invoke(tb, {e})
+                Assert.True(e.Handled, c)
+            Next
+        End Using
+    End Sub
+
+End Class
