@@ -61,6 +61,16 @@ Partial Public Class dlgConfig
         'コントロールの初期化
         InitControls()
 
+        ' Mono lays a NumericUpDown's text box under its spin buttons, which hide right-aligned
+        ' numbers there.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each nud As NumericUpDown In {nudCOVertical, nudCOHorizontal, nudCWVertical, nudCWHorizontal, nudTOX, nudTOY,
+                                              nudLZZoom, nudLOX, nudLOY, nudLSWidth, nudLSHeight, nudLVInterval}
+                nud.TextAlign = HorizontalAlignment.Left
+            Next
+        End If
+
+
         '設定情報を表示する
         SetConfigInfo(_cnf.Item)
     End Sub
