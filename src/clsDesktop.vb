@@ -46,11 +46,12 @@ Public Class clsDesktop
 
     ''' <summary>
     ''' A new bitmap of r's size holding that part of the last frame, r in screen coordinates; what
-    ''' lies outside the screens stays blank. The caller disposes it.
+    ''' lies outside the screens is black. The caller disposes it.
     ''' </summary>
     Public Function GetImage(ByVal r As Rectangle) As Bitmap
         Dim bmp As New Bitmap(r.Width, r.Height)
         Using g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.Black)
             g.DrawImageUnscaled(_frame, _bounds.X - r.X, _bounds.Y - r.Y)
         End Using
         Return bmp

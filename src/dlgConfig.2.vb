@@ -70,7 +70,6 @@ Partial Public Class dlgConfig
             Next
         End If
 
-
         '設定情報を表示する
         SetConfigInfo(_cnf.Item)
     End Sub

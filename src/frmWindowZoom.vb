@@ -6,6 +6,12 @@ Public Class frmWindowZoom
     ''' Long, so it compares directly against the Int64 masked value in WndProc.
     ''' </summary>
     Private Const SC_CLOSE As Long = &HF060
+    Private Const WM_CLOSE As Integer = &H10
+
+    ''' <summary>
+    ''' Set when the close box has hidden the window under Mono, which follows it with WM_CLOSE.
+    ''' </summary>
+    Private _closeBox As Boolean
 
     Private _zm As New clsZoom
     Private WithEvents _cf As New clsZoomFormat
@@ -183,6 +189,12 @@ Public Class frmWindowZoom
         End If
     End Sub
 
+    Private Sub picClient_MouseDown(sender As Object, e As MouseEventArgs) Handles picClient.MouseDown
+        ' Under Mono the picture box never takes the focus, so the wheel and the keys would go to
+        ' the window that had it: a click gives it to this window.
+        Focus()
+    End Sub
+
     Private Sub picClient_Paint(sender As Object, e As PaintEventArgs) Handles picClient.Paint
         Me.Text = _cf.Text
         _zm.Draw(e.Graphics)
@@ -230,9 +242,15 @@ Public Class frmWindowZoom
                 Select Case (m.WParam.ToInt64() And &HFFF0L)
                     Case SC_CLOSE
                         Hide()
+                        _closeBox = Type.GetType("Mono.Runtime") IsNot Nothing
                     Case Else
                         MyBase.WndProc(m)
                 End Select
+            Case WM_CLOSE
+                ' Under Mono the window manager's close sends SC_CLOSE and then WM_CLOSE, which would
+                ' close and dispose the hidden window: only that WM_CLOSE is dropped.
+                If Not _closeBox Then MyBase.WndProc(m)
+                _closeBox = False
             Case Else
                 MyBase.WndProc(m)
         End Select

@@ -12,7 +12,6 @@ Partial Class niBase
       ' Mono's NotifyIcon does not join the container it is given, so it is disposed by name.
       If disposing Then niTaskTray.Dispose()
       If disposing AndAlso components IsNot Nothing Then
-
         components.Dispose()
       End If
     Finally

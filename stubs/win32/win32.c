@@ -4,10 +4,13 @@
  *
  *   SetWindowsHookEx(WH_MOUSE_LL)  a thread polls the pointer (XQueryPointer, every 10 ms) and calls
  *                                  the hook with WM_MOUSEMOVE and the button messages.
- *   RegisterHotKey                 grabs the key on the root window; a press is posted to hWnd as
+ *   RegisterHotKey                 grabs the key on the root window, also with CapsLock and NumLock
+ *                                  on, as Windows ignores them; a press is posted to hWnd as
  *                                  WM_HOTKEY through Mono's "_SWF_PostMessageAtom" client message.
- *   GetModuleHandle, CallNextHookEx, SetWindowPos, SetLayeredWindowAttributes
- *                                  answer only: Mono's Form keeps TopMost and Opacity itself.
+ *   SetWindowPos(HWND_TOP)         raises hWnd's top-level window (the child of the root that holds
+ *                                  it); the code calls it only so, with SWP_NOMOVE and SWP_NOSIZE.
+ *   GetModuleHandle, CallNextHookEx, SetLayeredWindowAttributes
+ *                                  answer only: Mono's Form keeps Opacity itself.
  *
  * Built and placed beside CrossPt.exe by build.sh; CrossPt.exe.config maps the DLL names here.
  */
@@ -176,14 +179,29 @@ intptr_t CallNextHookEx(intptr_t hhk, int nCode, intptr_t wParam, intptr_t lPara
 
 int SetWindowPos(intptr_t hWnd, intptr_t hWndInsertAfter, int X, int Y, int cx, int cy, unsigned int uFlags)
 {
-    (void)hWnd;
+    Window w = (Window)hWnd, root, parent, *children;
+    unsigned int n;
+    int ok = 0;
     (void)hWndInsertAfter;
     (void)X;
     (void)Y;
     (void)cx;
     (void)cy;
     (void)uFlags;
-    return 1;
+    pthread_mutex_lock(&lock);
+    if (dpy || (dpy = XOpenDisplay(NULL))) {
+        while ((ok = XQueryTree(dpy, w, &root, &parent, &children, &n)) && parent != root) {
+            if (children) XFree(children);
+            w = parent;
+        }
+        if (ok) {
+            if (children) XFree(children);
+            XRaiseWindow(dpy, w);
+            XFlush(dpy);
+        }
+    }
+    pthread_mutex_unlock(&lock);
+    return ok != 0;
 }
 
 int SetLayeredWindowAttributes(intptr_t hWnd, int crKey, unsigned char bAlpha, int dwFlags)
@@ -201,6 +219,18 @@ static int on_error(Display *d, XErrorEvent *e)
     if (d != dpy) return old_handler ? old_handler(d, e) : 0;
     grab_failed = 1;
     return 0;
+}
+
+/* Grabs or lets go of the key with its modifiers, alone and with CapsLock, NumLock or both. Called
+ * with the lock held. */
+static void grab(unsigned int keycode, unsigned int mask, int on)
+{
+    static const unsigned int locks[] = { 0, LockMask, Mod2Mask, LockMask | Mod2Mask };
+    int i;
+    for (i = 0; i < 4; i++) {
+        if (on) XGrabKey(dpy, (int)keycode, mask | locks[i], DefaultRootWindow(dpy), True, GrabModeAsync, GrabModeAsync);
+        else XUngrabKey(dpy, (int)keycode, mask | locks[i], DefaultRootWindow(dpy));
+    }
 }
 
 static KeySym vk_to_keysym(unsigned int vk)
@@ -231,10 +261,14 @@ int RegisterHotKey(intptr_t hWnd, int id, unsigned int fsModifiers, unsigned int
     if (!keycode) goto done;
     grab_failed = 0;
     old_handler = XSetErrorHandler(on_error);
-    XGrabKey(dpy, (int)keycode, mask, DefaultRootWindow(dpy), True, GrabModeAsync, GrabModeAsync);
+    grab(keycode, mask, 1);
     XSync(dpy, False);
     XSetErrorHandler(old_handler);
-    if (grab_failed) goto done;
+    if (grab_failed) {
+        grab(keycode, mask, 0);
+        XFlush(dpy);
+        goto done;
+    }
     hotkeys[slot] = (HOTKEY){ 1, hWnd, id, keycode, mask, fsModifiers, vk };
     ok = 1;
 done:
@@ -249,7 +283,7 @@ int UnregisterHotKey(intptr_t hWnd, int id)
     for (i = 0; i < MAX_HOTKEYS; i++) {
         HOTKEY *h = &hotkeys[i];
         if (!h->used || h->hwnd != hWnd || h->id != id) continue;
-        XUngrabKey(dpy, (int)h->keycode, h->mask, DefaultRootWindow(dpy));
+        grab(h->keycode, h->mask, 0);
         XFlush(dpy);
         h->used = 0;
         ok = 1;

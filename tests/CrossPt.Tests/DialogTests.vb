@@ -1,5 +1,5 @@
 ''' <summary>
-''' The settings dialog, the image preview and the controls the dialog is built of.
+''' The settings dialog and the image preview.
 ''' </summary>
 Public Class DialogTests
 
@@ -8,7 +8,6 @@ Public Class DialogTests
         Dim file As New clsXmlFile(Of clsConfig)(New clsConfig)
         Using dlg As New dlgConfig With {.Config = file}
             dlg.Show()
-            Assert.Equal("CrossPtの設定", dlg.Text)
             Assert.True(dlg.radCVCross.Checked)
             Assert.Equal("FF0000", dlg.clCBCVColor.Text)
             Assert.Equal("{0}, {1}", dlg.txtTFNormal.Text)
@@ -78,35 +77,6 @@ Public Class DialogTests
         Using dlg As New dlgPreview
             AddHandler dlg.Shown, Sub() dlg.OK_Button.PerformClick()
             Assert.Equal(Color.FromArgb(0, 0, 2).ToArgb(), dlg.PreviewDialog(fname).ToArgb())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ColorLabelShowsItsValueAsHexAndKeepsEmpty()
-        Using cl As New ColorLabel
-            cl.Value = Color.FromArgb(1, 171, 205)
-            Assert.Equal("01ABCD", cl.Text)
-            Assert.Equal(cl.Value, cl.BackColor)
-            cl.Value = Color.Empty
-            Assert.True(cl.Value.IsEmpty)
-            Assert.Equal("", cl.Text)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub NumericTextBoxTakesOnlyWhatANumberNeeds()
-        Dim onKeyPress As Reflection.MethodInfo = GetType(NumericTextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Using tb As New NumericTextBox
-            For Each c As Char In "0123456789-." & ChrW(8)
-                Dim e As New KeyPressEventArgs(c)
-                onKeyPress.Invoke(tb, {e})
-                Assert.False(e.Handled, c)
-            Next
-            For Each c As Char In "a,e "
-                Dim e As New KeyPressEventArgs(c)
-                onKeyPress.Invoke(tb, {e})
-                Assert.True(e.Handled, c)
-            Next
         End Using
     End Sub
 

@@ -14,25 +14,20 @@ Public Class HotKeyTests
 
     <Fact>
     Public Sub AChangedKeyReplacesTheOldOneAndUnregisterFreesIt()
-        Const CTRL_ALT As UInt32 = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT
         Using w As New HotKeyWindow
             w.Show()
             Dim hk As New clsHotKey
-            hk.Register(w.Handle, 7, CTRL_ALT, Keys.D5)
+            hk.Register(w.Handle, 7, clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, Keys.D5)
+            hk.Register(w.Handle, 7, clsConfigHotKeyData.MOD_SHIFT Or clsConfigHotKeyData.MOD_ALT, Keys.F6)
             XDo("key ctrl+alt+5")
-            Assert.True(PumpUntil(Function() w.Received.Count = 1), w.Handle.ToString())
+            Assert.False(PumpUntil(Function() w.Received.Count > 0))
+            XDo("key shift+alt+F6")
+            Assert.True(PumpUntil(Function() w.Received.Count = 1))
             Assert.Equal(7, w.Received(0))
 
-            hk.Register(w.Handle, 7, clsConfigHotKeyData.MOD_SHIFT Or clsConfigHotKeyData.MOD_ALT, Keys.F6)
-            XDo("key ctrl+alt+5 shift+alt+F6")
-            Assert.True(PumpUntil(Function() w.Received.Count = 2), String.Join(",", w.Received))
-            PumpUntil(Function() w.Received.Count > 2)
-            Assert.Equal(2, w.Received.Count)
-
-            hk.Unregister()
             hk.Unregister()
             XDo("key shift+alt+F6")
-            Assert.False(PumpUntil(Function() w.Received.Count > 2))
+            Assert.False(PumpUntil(Function() w.Received.Count > 1))
         End Using
     End Sub
 

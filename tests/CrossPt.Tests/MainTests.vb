@@ -9,7 +9,7 @@ Public Class MainTests
     End Function
 
     <Fact>
-    Public Sub FirstStartShowsTheDefaultCrosshairAndExitClosesIt()
+    Public Sub FirstStartShowsTheDefaultCrosshairThatFollowsThePointerAndExitClosesIt()
         FreshSettingsFile()
         UseFormsContext()
         XDo("mousemove 300 200")
@@ -18,9 +18,11 @@ Public Class MainTests
         Assert.True(PumpUntil(Function() VisibleLines().Count = 2))
         Assert.Contains(VisibleLines(), Function(f) TypeOf f Is frmVertical AndAlso f.Left = 301 AndAlso f.Height = 768 AndAlso f.BackColor = Color.Red)
         Assert.Contains(VisibleLines(), Function(f) TypeOf f Is frmHorizontal AndAlso f.Top = 201 AndAlso f.Width = 1024)
+        XDo("mousemove 600 500")
+        Assert.True(PumpUntil(Function() VisibleLines().All(Function(f) f.Left = 601 OrElse f.Top = 501)))
 
         Detach()
-        main.Close()
+        main.tsmiExit.PerformClick()
         Assert.Empty(Application.OpenForms.OfType(Of frmCusor)())
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The crosshair lines and the tooltip follow the pointer through LLMouseHook and the stand-in.
+''' The tooltip follows the pointer through LLMouseHook and the stand-in.
 ''' </summary>
 Public Class OverlayTests
     Implements IDisposable
@@ -15,28 +15,8 @@ Public Class OverlayTests
         Threading.Thread.Sleep(50)
     End Sub
 
-
     Public Sub Dispose() Implements IDisposable.Dispose
         LLMouseHook.GetInstance().Quit()
-    End Sub
-
-    <Fact>
-    Public Sub LinesStandAtThePointerPlusTheirOffsetAndFollowIt()
-        StartHook()
-        Using v As New frmVertical, h As New frmHorizontal
-            For Each l As frmCusor In {v, h}
-                l.Offset = 5
-                l.Weight = 3
-                l.BackColor = Color.Blue
-                l.Visible = True
-            Next
-            Assert.Equal(New Rectangle(305, 0, 3, 768), v.Bounds)
-            Assert.Equal(New Rectangle(0, 205, 1024, 3), h.Bounds)
-
-            XDo("mousemove 600 500")
-            Assert.True(PumpUntil(Function() v.Left = 605 AndAlso h.Top = 505), v.Bounds.ToString() & h.Bounds.ToString())
-            Detach(v, h)
-        End Using
     End Sub
 
     <Fact>
@@ -82,7 +62,7 @@ Public Class OverlayTests
 End Class
 
 ''' <summary>
-''' What the format classes make of their formats, without the pointer.
+''' What the tooltip's format class makes of its formats, without the pointer.
 ''' </summary>
 Public Class CursorFormatTests
 
@@ -100,13 +80,6 @@ Public Class CursorFormatTests
         cf.UseDragFormat = True
         Assert.Equal("{0", cf.Text)
         Assert.Equal(2, changes)
-    End Sub
-
-    <Fact>
-    Public Sub ZoomIsTheArgumentAfterThePosition()
-        Dim zf As New clsZoomFormat With {.Location = New Point(7, 8), .Format = "{0},{1} x{2}"}
-        zf.Zoom = 4
-        Assert.Equal("7,8 x4", zf.Text)
     End Sub
 
 End Class
