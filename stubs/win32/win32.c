@@ -188,17 +188,16 @@ int SetWindowPos(intptr_t hWnd, intptr_t hWndInsertAfter, int X, int Y, int cx, 
     (void)cx;
     (void)cy;
     (void)uFlags;
+    /* The code calls this on the hook's moves, so the hook has opened dpy. */
     pthread_mutex_lock(&lock);
-    if (dpy || (dpy = XOpenDisplay(NULL))) {
-        while ((ok = XQueryTree(dpy, w, &root, &parent, &children, &n)) && parent != root) {
-            if (children) XFree(children);
-            w = parent;
-        }
-        if (ok) {
-            if (children) XFree(children);
-            XRaiseWindow(dpy, w);
-            XFlush(dpy);
-        }
+    while ((ok = XQueryTree(dpy, w, &root, &parent, &children, &n)) && parent != root) {
+        if (children) XFree(children);
+        w = parent;
+    }
+    if (ok) {
+        if (children) XFree(children);
+        XRaiseWindow(dpy, w);
+        XFlush(dpy);
     }
     pthread_mutex_unlock(&lock);
     return ok != 0;
