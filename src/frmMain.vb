@@ -153,7 +153,7 @@ Public Class frmMain
                                             Handles Me.TaskTrayDoubleClick
 
         ' ShowDialog blocks here, but the tray menu can still be opened; Exit stays disabled until
-        ' the dialog returns.
+        ' no dialog is left open.
         Me.tsmiExit.Enabled = False
 
         ' _dc is set only while the dialog is shown, so a second request brings it to the front
@@ -162,7 +162,7 @@ Public Class frmMain
             Then Me.ConfigDialog() _
             Else _dc.Activate()
 
-        Me.tsmiExit.Enabled = True
+        Me.tsmiExit.Enabled = (_dc Is Nothing AndAlso _da Is Nothing)
 
     End Sub
 
@@ -176,7 +176,7 @@ Public Class frmMain
             Then Me.ConfigDialog() _
             Else _dc.Activate()
 
-        Me.tsmiExit.Enabled = True
+        Me.tsmiExit.Enabled = (_dc Is Nothing AndAlso _da Is Nothing)
 
     End Sub
 
@@ -198,7 +198,7 @@ Public Class frmMain
             _da.Activate()
         End If
 
-        Me.tsmiExit.Enabled = True
+        Me.tsmiExit.Enabled = (_dc Is Nothing AndAlso _da Is Nothing)
 
     End Sub
 

@@ -77,10 +77,26 @@ Public Class MainTests
         UseFormsContext()
         Dim main As New frmMain
         main.Show()
-        Dim about As String = CloseNextForm(Function(f) TypeOf f Is dlgAboutMe, AddressOf main.tsmiAboutBox.PerformClick)
+        ' A second request while a dialog is open only brings it forward: 終了 stays off until no
+        ' dialog is left open.
+        Dim exitWhileOpen As New List(Of Boolean)
+        Dim about As String = CloseNextForm(Function(f) TypeOf f Is dlgAboutMe, AddressOf main.tsmiAboutBox.PerformClick, _
+                                            Sub()
+                                                main.tsmiAboutBox.PerformClick()
+                                                exitWhileOpen.Add(main.tsmiExit.Enabled)
+                                            End Sub)
         Assert.EndsWith("のバージョン情報", about)
-        Dim config As String = CloseNextForm(Function(f) TypeOf f Is dlgConfig, AddressOf main.tsmiConfig.PerformClick)
+        Assert.True(main.tsmiExit.Enabled)
+        Dim config As String = CloseNextForm(Function(f) TypeOf f Is dlgConfig, AddressOf main.tsmiConfig.PerformClick, _
+                                             Sub()
+                                                 main.tsmiConfig.PerformClick()
+                                                 exitWhileOpen.Add(main.tsmiExit.Enabled)
+                                                 CloseNextForm(Function(f) TypeOf f Is dlgAboutMe, AddressOf main.tsmiAboutBox.PerformClick)
+                                                 exitWhileOpen.Add(main.tsmiExit.Enabled)
+                                             End Sub)
         Assert.Equal("CrossPtの設定", config)
+        Assert.Equal({False, False, False}, exitWhileOpen)
+        Assert.True(main.tsmiExit.Enabled)
         Detach()
         main.Close()
     End Sub

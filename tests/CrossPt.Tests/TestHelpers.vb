@@ -58,9 +58,10 @@ Module TestHelpers
 
     ''' <summary>
     ''' Runs action, which shows a modal form; the first open form that found() picks is closed
-    ''' once it shows, and returned with its caption read.
+    ''' once it shows, after whileOpen has run, and returned with its caption read.
     ''' </summary>
-    Public Function CloseNextForm(ByVal found As Func(Of Form, Boolean), ByVal action As Action) As String
+    Public Function CloseNextForm(ByVal found As Func(Of Form, Boolean), ByVal action As Action, _
+                                  Optional ByVal whileOpen As Action = Nothing) As String
         Dim text As String = Nothing
         Using t As New Windows.Forms.Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
@@ -68,6 +69,7 @@ Module TestHelpers
                                    If f IsNot Nothing Then
                                        t.Stop()
                                        text = f.Text
+                                       whileOpen?.Invoke()
                                        f.Close()
                                    End If
                                End Sub
