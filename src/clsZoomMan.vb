@@ -13,12 +13,13 @@ Public Class clsZoomMan
             Return _follow
         End Get
         Set(ByVal value As Boolean)
+            ' The visibility is read before _follow changes, so the newly selected form takes
+            ' the one the magnifier had and the other is hidden.
+            Dim v As Boolean = Visible
             _follow = value
             _fzm.Follow = value
 
-            ' _follow is already updated, so this reads the newly selected form's visibility,
-            ' applies it to that form, and hides the other.
-            Visible = Visible
+            Visible = v
         End Set
     End Property
 
@@ -93,7 +94,8 @@ Public Class clsZoomMan
         End Get
         Set(ByVal value As Boolean)
             _wzm.TopMost = value
-            _wzm.SendToBack()
+            ' Sending a topmost window to the back would take its topmost state away.
+            If Not value Then _wzm.SendToBack()
         End Set
     End Property
 

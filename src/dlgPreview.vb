@@ -130,8 +130,10 @@ Public Class dlgPreview
     ''' <remarks></remarks>
     Private Sub picPreview_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPreview.MouseUp
         ' Integer division maps the control point back to a source pixel. For example, at ×4 a
-        ' click at (13, 9) reads pixel (3, 2).
-        _ret = _bmp.GetPixel(e.X \ _zoom, e.Y \ _zoom)
+        ' click at (13, 9) reads pixel (3, 2). A button released outside the box reads nothing.
+        If picPreview.ClientRectangle.Contains(e.Location) Then
+            _ret = _bmp.GetPixel(e.X \ _zoom, e.Y \ _zoom)
+        End If
     End Sub
 
     ''' <summary>

@@ -264,6 +264,10 @@ Public Class frmMain
         _tt.Visible = False
         _zm.Visible = False
 
+        ' The magnifier window's bounds are copied before the dialog shows them, so a size set in
+        ' the dialog is the one applied and saved.
+        Me.GetLastLupeBounds(_cnf.Item.Lupe, _zm)
+
         _dc = New dlgConfig
 
         With _dc
@@ -272,9 +276,6 @@ Public Class frmMain
                 ' Only OK replaces the settings; on cancel the previous object stays in use.
                 _cnf = .Config
                 If _cnf.Save Then
-                    ' This runs after Save, so the copied magnifier bounds reach the file only on
-                    ' a later save.
-                    Me.GetLastLupeBounds(_cnf.Item.Lupe, _zm)
                     Me.SetConfigInfo(_cnf.Item)
                     saved = True
                 Else
@@ -482,7 +483,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The form must be enabled, the magnifier must not follow the cursor, and SaveBounds must be
+    ''' The magnifier must be enabled, must not follow the cursor, and SaveBounds must be
     ''' set. Only then are location and client size copied into cnf, and the function returns True
     ''' so callers save only in that case.
     ''' </summary>
@@ -491,7 +492,7 @@ Public Class frmMain
 
         Dim b As Boolean = False
         With cnf
-            If Me.Enabled And Not .Follow And .SaveBounds Then
+            If .Enabled And Not .Follow And .SaveBounds Then
                 .Location = zm.Location
                 .ClientSize = zm.ClientSize
                 b = True

@@ -12,6 +12,8 @@ Partial Class frmMouseHook
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            ' Leaves the shared hook's events, so the hook no longer holds this form.
+            Me._llmh = Nothing
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -8,6 +8,8 @@ Partial Class frmWindowZoom
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        ' The formatter follows the shared hook; letting go of its events frees this form.
+        If disposing Then _cf = Nothing
         MyBase.Dispose(disposing)
     End Sub
 

@@ -74,10 +74,22 @@ Public Class DialogTests
             img.SetPixel(1, 0, Color.FromArgb(0, 0, 1))
             img.Save(fname, Imaging.ImageFormat.Png)
         End Using
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
         Using dlg As New dlgPreview
-            AddHandler dlg.Shown, Sub() dlg.OK_Button.PerformClick()
+            ' A press on the image that is released beside it is no click.
+            AddHandler dlg.Shown, Sub()
+                                      PumpUntil(Function() dlg.picPreview.Width = 2)
+                                      Dim p As Point = dlg.picPreview.PointToScreen(Point.Empty)
+                                      XDo(String.Format("mousemove {0} {1} mousedown 1 mousemove {2} {1} mouseup 1", p.X, p.Y, p.X + 40))
+                                      PumpUntil(Function() errors.Any())
+                                      dlg.OK_Button.PerformClick()
+                                  End Sub
             Assert.Equal(Color.FromArgb(0, 0, 2).ToArgb(), dlg.PreviewDialog(fname).ToArgb())
         End Using
+        RemoveHandler Application.ThreadException, onError
+        Assert.Empty(errors)
     End Sub
 
 End Class

@@ -49,6 +49,8 @@ Public Class MainTests
             .Tip.HotKey = New clsConfigHotKeyData With {.Enabled = True, .Modifiers = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, .VKey = Keys.D2}
             .Lupe.HotKey = New clsConfigHotKeyData With {.Enabled = True, .Modifiers = clsConfigHotKeyData.MOD_CONTROL Or clsConfigHotKeyData.MOD_ALT, .VKey = Keys.D3}
             .HotKeysEnabled = True
+            .Lupe.Follow = False
+            .Lupe.SaveBounds = True
         End With
         Assert.True(New clsXmlFile(Of clsConfig)(FreshSettingsFile(), cnf).Save())
         UseFormsContext()
@@ -65,15 +67,25 @@ Public Class MainTests
         XDo("key ctrl+alt+3")
         XDo("key ctrl+alt+1")
         Assert.True(PumpUntil(Function() VisibleLines().Count = 1))
-        Assert.Empty(Application.OpenForms.OfType(Of frmFollowZoom)().Where(Function(f) f.Visible))
+        Assert.Empty(Application.OpenForms.OfType(Of frmWindowZoom)().Where(Function(f) f.Visible))
 
         Detach()
         main.Close()
+        ' Nor does the size of its unused window replace the saved one at exit.
+        Dim saved As New clsXmlFile(Of clsConfig)(clsConfig.FileName)
+        Assert.True(saved.Load())
+        Assert.Equal(New Size(160, 120), saved.Item.Lupe.ClientSize)
     End Sub
 
     <Fact>
     Public Sub TrayMenuOpensTheAboutBoxAndTheSettingsDialog()
-        FreshSettingsFile()
+        Dim cnf As New clsConfig
+        With cnf.Lupe
+            .Enabled = True
+            .Follow = False
+            .SaveBounds = True
+        End With
+        Assert.True(New clsXmlFile(Of clsConfig)(FreshSettingsFile(), cnf).Save())
         UseFormsContext()
         Dim main As New frmMain
         main.Show()
@@ -97,6 +109,17 @@ Public Class MainTests
         Assert.Equal("CrossPtの設定", config)
         Assert.Equal({False, False, False}, exitWhileOpen)
         Assert.True(main.tsmiExit.Enabled)
+
+        ' OK gives the magnifier window the size set in the dialog.
+        CloseNextForm(Function(f) TypeOf f Is dlgConfig, AddressOf main.tsmiConfig.PerformClick, _
+                      Sub()
+                          Dim dlg As dlgConfig = Application.OpenForms.OfType(Of dlgConfig)().Single()
+                          dlg.nudLSWidth.Value = 300
+                          dlg.OK_Button.PerformClick()
+                      End Sub)
+        Dim wz As frmWindowZoom = Application.OpenForms.OfType(Of frmWindowZoom)().Single()
+        Assert.True(wz.Visible)
+        Assert.InRange(wz.ClientSize.Width, 300, 310)
         Detach()
         main.Close()
     End Sub

@@ -22,7 +22,8 @@ Public Class OverlayTests
     <Fact>
     Public Sub TooltipShowsThePositionBesideThePointerAndFlipsAtTheEdge()
         StartHook()
-        Using tt As New frmToolTip
+        Dim tt As New frmToolTip
+        Using tt
             tt.Offset = New Point(16, 16)
             tt.Format = "{0}, {1}"
             tt.Follow = True
@@ -39,9 +40,11 @@ Public Class OverlayTests
             Assert.True(tt.Right < 1010, tt.Bounds.ToString())
 
             Assert.Equal(760 - 16 - tt.Height, tt.Top)
-            Detach(tt)
-
         End Using
+        ' Disposed, it leaves the shared hook and stays where it was.
+        Dim last As Point = tt.Location
+        XDo("mousemove 500 400")
+        Assert.False(PumpUntil(Function() tt.Location <> last), tt.Location.ToString())
     End Sub
 
     <Fact>

@@ -35,8 +35,8 @@ Module TestHelpers
     End Function
 
     ''' <summary>
-    ''' Forms stay subscribed to the shared hook after they close, as in the program, where they live
-    ''' until it ends; a test switches their events off before it closes them.
+    ''' Forms stay subscribed to the shared hook until they are disposed, as in the program, where they
+    ''' live until it ends; a test switches their events off before it closes them.
     ''' </summary>
     Public Sub Detach(ByVal ParamArray forms As frmMouseHook())
         For Each f As frmMouseHook In forms.Concat(Application.OpenForms.OfType(Of frmMouseHook)())

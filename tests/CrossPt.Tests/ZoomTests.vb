@@ -99,9 +99,8 @@ Public Class ZoomTests
         XDo("mousemove 400 300")
         Assert.True(PumpUntil(Function() fz.Location = New Point(416, 316)), fz.Location.ToString())
 
-        ' A new mode takes the visibility its own form had; the other form is hidden.
+        ' A new mode keeps the magnifier shown, now in the window; the other form is hidden.
         zm.Follow = False
-        zm.Visible = True
         Dim wz As frmWindowZoom = Application.OpenForms.OfType(Of frmWindowZoom)().Single()
         Assert.True(wz.Visible)
         Assert.False(fz.Visible)
