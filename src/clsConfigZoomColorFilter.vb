@@ -14,7 +14,7 @@ Option Explicit On
   ''' Matrix as the ColorMatrix that ImageAttributes takes, built anew on each read. Matrix holds
   ''' one output channel a row (R' = ..., as the dialog shows it); ColorMatrix holds one a column.
   ''' </summary>
-  Public ReadOnly Property SDICMatrix As Imaging.ColorMatrix
+  Public ReadOnly Property ColorMatrix As Imaging.ColorMatrix
     Get
       Dim cm As New Imaging.ColorMatrix
       For row As Integer = 0 To 4

@@ -71,7 +71,7 @@ Public Class clsZoom
         End Get
         Set(ByVal value As clsConfigZoomColorFilter)
             _zcm = value
-            _ia.SetColorMatrix(_zcm.SDICMatrix)
+            _ia.SetColorMatrix(_zcm.ColorMatrix)
         End Set
     End Property
 

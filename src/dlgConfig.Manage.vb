@@ -49,13 +49,13 @@ Partial Public Class dlgConfig
         Else
 
             '選択したプリセットを取得
-            Dim jzfilter As clsConfigZoomColorFilter =
+            Dim filter As clsConfigZoomColorFilter =
                 DirectCast(cboLCPreset.SelectedItem, clsConfigZoomColorFilter)
 
             ' The custom preset uses Id 999, the same value that cboLCPresetManage uses to unlock
             ' the matrix. The 25 text boxes are read-only for any other preset and filled from
             ' that preset, so only the custom case needs a numeric check.
-            Select Case jzfilter.Id
+            Select Case filter.Id
                 Case 999
                     'カスタムの場合は数値チェックを行う
                     Dim r As Integer
@@ -586,18 +586,18 @@ Partial Public Class dlgConfig
     Private Sub cboLCPresetManage()
 
         '選択したプリセット取得
-        Dim jzfilter As clsConfigZoomColorFilter =
+        Dim filter As clsConfigZoomColorFilter =
             DirectCast(cboLCPreset.SelectedItem, clsConfigZoomColorFilter)
 
         ' With no selection the matrix boxes and the init button keep their current state.
-        If jzfilter IsNot Nothing Then
+        If filter IsNot Nothing Then
 
             'プリセット値を各テキストに設定
-            SetConfigZoomColorMatrix(jzfilter.Matrix)
+            SetConfigZoomColorMatrix(filter.Matrix)
 
             '　カスタマイズの場合、変更を許可する
             '　その他の場合、変更不可にして初期化ボタンを無効にする
-            If jzfilter.Id = 999 Then
+            If filter.Id = 999 Then
                 Dim r As Integer
                 Dim c As Integer
                 For r = 0 To 4

@@ -99,9 +99,9 @@ Public Class frmToolTip
     ''' </summary>
     Private Sub lblToolTip_Paint(sender As Object, e As PaintEventArgs) Handles lblToolTip.Paint
 
-        Dim col As String = _cf.Text
-        If Not String.IsNullOrEmpty(col) Then
-            lblToolTip.Text = col
+        Dim s As String = _cf.Text
+        If Not String.IsNullOrEmpty(s) Then
+            lblToolTip.Text = s
         Else
             lblToolTip.Text = STR_FMT_DEF
         End If

@@ -153,7 +153,7 @@ Public Class frmWindowZoom
     ''' The outer bounds at load are what the restore-size item returns to, replacing what the
     ''' Location and ClientSize setters recorded.
     ''' </summary>
-    Private Sub frmFollowZoom_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmWindowZoom_Load(sender As Object, e As EventArgs) Handles Me.Load
         _zm.CursorPos = Cursor.Position
         _zm.ImageSize = MyBase.ClientSize
         _inizm = Zoom
