@@ -202,7 +202,7 @@ Partial Public Class dlgConfig
         ' keep the default text.
         Select Case DirectCast(e.ListItem, clsConfig.CrossBackgroundType)
             Case clsConfig.CrossBackgroundType.Color
-                e.Value = "色"
+                e.Value = STR_CBO_TYPE_BG_COLOR
             Case clsConfig.CrossBackgroundType.Image
                 e.Value = STR_CBO_TYPE_BG_IMAGE
         End Select

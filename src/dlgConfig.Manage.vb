@@ -29,7 +29,7 @@ Partial Public Class dlgConfig
         '表示場所の選択チェック
         If radLTFollow.Checked = False And radLTWindow.Checked = False Then
             'アラームメッセージ表示
-            tabctrlConfig.SelectTab(3)
+            tabctrlConfig.SelectTab(IDX_TAB_ZOOM)
             ' The tab is selected before the message box so the page with the bad entry is showing
             ' behind it. A control can only take focus once its tab page is visible.
             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_ZM_NOSELECT_DISP)
@@ -41,7 +41,7 @@ Partial Public Class dlgConfig
         'プリセットの選択チェック
         If cboLCPreset.SelectedIndex = -1 Then
             'アラームメッセージ表示
-            tabctrlConfig.SelectTab(3)
+            tabctrlConfig.SelectTab(IDX_TAB_ZOOM)
             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_ZM_NOSELECT_PRESET)
             cboLCPreset.Focus()
             Return False
@@ -52,11 +52,11 @@ Partial Public Class dlgConfig
             Dim filter As clsConfigZoomColorFilter =
                 DirectCast(cboLCPreset.SelectedItem, clsConfigZoomColorFilter)
 
-            ' The custom preset uses Id 999, the same value that cboLCPresetManage uses to unlock
-            ' the matrix. The 25 text boxes are read-only for any other preset and filled from
-            ' that preset, so only the custom case needs a numeric check.
+            ' cboLCPresetManage unlocks the matrix only for the custom preset. The 25 text boxes
+            ' are read-only for any other preset and filled from that preset, so only the custom
+            ' case needs a numeric check.
             Select Case filter.Id
-                Case 999
+                Case clsColorFilterCollection.PRESET_CUSTOM
                     'カスタムの場合は数値チェックを行う
                     Dim r As Integer
                     Dim c As Integer
@@ -68,7 +68,7 @@ Partial Public Class dlgConfig
                             ' only one error at a time.
                             If IsNumeric(txtLCMat(r, c).Text) = False Then
                                 'アラームメッセージ表示
-                                tabctrlConfig.SelectTab(3)
+                                tabctrlConfig.SelectTab(IDX_TAB_ZOOM)
                                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_ZM_NONUM_FILTER)
                                 txtLCMat(r, c).Focus()
                                 Return False
@@ -78,8 +78,8 @@ Partial Public Class dlgConfig
             End Select
         End If
 
-        ' True covers any preset other than 999 without further checks, since those matrices come
-        ' from the preset itself.
+        ' True covers any preset other than the custom one without further checks, since those
+        ' matrices come from the preset itself.
         Return True
 
     End Function
@@ -99,7 +99,7 @@ Partial Public Class dlgConfig
             ' error is shown.
             If cboHCModi.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_MODI)
                 cboHCModi.Focus()
                 Return False
@@ -107,7 +107,7 @@ Partial Public Class dlgConfig
 
             If cboHCVKey.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_VKEY)
                 cboHCVKey.Focus()
                 Return False
@@ -121,7 +121,7 @@ Partial Public Class dlgConfig
                 cboHCModi.SelectedIndex = cboHTModi.SelectedIndex And _
                 cboHCVKey.SelectedIndex = cboHTVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHCModi.Focus()
                 Return False
@@ -133,7 +133,7 @@ Partial Public Class dlgConfig
                 cboHCModi.SelectedIndex = cboHLModi.SelectedIndex And _
                 cboHCVKey.SelectedIndex = cboHLVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHCModi.Focus()
                 Return False
@@ -145,7 +145,7 @@ Partial Public Class dlgConfig
         If chkHToolTip.Checked = True Then
             If cboHTModi.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_MODI)
                 cboHTModi.Focus()
                 Return False
@@ -153,7 +153,7 @@ Partial Public Class dlgConfig
 
             If cboHTVKey.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_VKEY)
                 cboHTVKey.Focus()
                 Return False
@@ -165,7 +165,7 @@ Partial Public Class dlgConfig
               cboHTModi.SelectedIndex = cboHCModi.SelectedIndex And _
               cboHTVKey.SelectedIndex = cboHCVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHTModi.Focus()
                 Return False
@@ -175,7 +175,7 @@ Partial Public Class dlgConfig
               cboHTModi.SelectedIndex = cboHLModi.SelectedIndex And _
               cboHTVKey.SelectedIndex = cboHLVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHTModi.Focus()
                 Return False
@@ -187,7 +187,7 @@ Partial Public Class dlgConfig
             ' A hotkey whose checkbox is off is not checked at all, even if its combos are unset.
             If cboHLModi.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_MODI)
                 cboHLModi.Focus()
                 Return False
@@ -195,7 +195,7 @@ Partial Public Class dlgConfig
 
             If cboHLVKey.SelectedIndex = -1 Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_NOSELECT_VKEY)
                 cboHLVKey.Focus()
                 Return False
@@ -205,7 +205,7 @@ Partial Public Class dlgConfig
                 cboHLModi.SelectedIndex = cboHCModi.SelectedIndex And _
                 cboHLVKey.SelectedIndex = cboHCVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHLModi.Focus()
                 Return False
@@ -215,7 +215,7 @@ Partial Public Class dlgConfig
                 cboHLModi.SelectedIndex = cboHTModi.SelectedIndex And _
                 cboHLVKey.SelectedIndex = cboHTVKey.SelectedIndex Then
                 'アラームメッセージ表示 
-                tabctrlConfig.SelectTab(4)
+                tabctrlConfig.SelectTab(IDX_TAB_HOTKEY)
                 clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_HK_SAME_COMBI)
                 cboHLModi.Focus()
                 Return False
@@ -597,7 +597,7 @@ Partial Public Class dlgConfig
 
             '　カスタマイズの場合、変更を許可する
             '　その他の場合、変更不可にして初期化ボタンを無効にする
-            If filter.Id = 999 Then
+            If filter.Id = clsColorFilterCollection.PRESET_CUSTOM Then
                 Dim r As Integer
                 Dim c As Integer
                 For r = 0 To 4

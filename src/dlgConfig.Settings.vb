@@ -857,16 +857,15 @@ Partial Public Class dlgConfig
     Private Function CheckLine() As Boolean
 
         If radCVCross.Checked = False And radCVVertical.Checked = False And radCVHorizontal.Checked = False Then
-            ' Tab index 1 is hard-coded as the lines tab. It is selected so that the focused
-            ' control is visible, and reordering the tabs would send the user to the wrong page.
-            tabctrlConfig.SelectTab(1)
+            ' The tab is selected so that the focused control is visible.
+            tabctrlConfig.SelectTab(IDX_TAB_LINE)
             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_DISP)
             radCVCross.Focus()
             Return False
         End If
 
         If cboCBackground.SelectedIndex = -1 Then
-            tabctrlConfig.SelectTab(1)
+            tabctrlConfig.SelectTab(IDX_TAB_LINE)
             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_BG)
             cboCBackground.Focus()
             Return False
@@ -878,7 +877,7 @@ Partial Public Class dlgConfig
             Case CUSAGE_NONE
                 If radCVCross.Checked Or radCVVertical.Checked Then
                     If clCBCVColor.Value.IsEmpty Then
-                        tabctrlConfig.SelectTab(1)
+                        tabctrlConfig.SelectTab(IDX_TAB_LINE)
                         clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_BGCOLOR)
                         cmdCBCVColorDlg.Focus()
                         Return False
@@ -886,7 +885,7 @@ Partial Public Class dlgConfig
                 End If
                 If radCVCross.Checked Or radCVHorizontal.Checked Then
                     If clCBCHColor.Value.IsEmpty Then
-                        tabctrlConfig.SelectTab(1)
+                        tabctrlConfig.SelectTab(IDX_TAB_LINE)
                         clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_BGCOLOR)
                         cmdCBCHColorDlg.Focus()
                         Return False
@@ -897,14 +896,14 @@ Partial Public Class dlgConfig
                     ' File.Exists is False for an empty or malformed path, so a blank file name
                     ' fails this check.
                     If File.Exists(txtCBIVFname.Text) = False Then
-                        tabctrlConfig.SelectTab(1)
+                        tabctrlConfig.SelectTab(IDX_TAB_LINE)
                         clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOEXIST_IMAGE)
                         txtCBIVFname.Focus()
                         Return False
                     End If
                     If chkCBIVTransparent.Checked Then
                         If clCBIVColor.Value.IsEmpty Then
-                            tabctrlConfig.SelectTab(1)
+                            tabctrlConfig.SelectTab(IDX_TAB_LINE)
                             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_TRCOLOR)
                             cmdCBIVColorDlg.Focus()
                             Return False
@@ -913,14 +912,14 @@ Partial Public Class dlgConfig
                 End If
                 If radCVCross.Checked Or radCVHorizontal.Checked Then
                     If File.Exists(txtCBIHFname.Text) = False Then
-                        tabctrlConfig.SelectTab(1)
+                        tabctrlConfig.SelectTab(IDX_TAB_LINE)
                         clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOEXIST_IMAGE)
                         txtCBIHFname.Focus()
                         Return False
                     End If
                     If chkCBIHTransparent.Checked Then
                         If clCBIHColor.Value.IsEmpty Then
-                            tabctrlConfig.SelectTab(1)
+                            tabctrlConfig.SelectTab(IDX_TAB_LINE)
                             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_CU_NOSELECT_TRCOLOR)
                             cmdCBIHColorDlg.Focus()
                             Return False
@@ -936,8 +935,7 @@ Partial Public Class dlgConfig
     Private Function CheckToolTip() As Boolean
 
         If String.IsNullOrWhiteSpace(lblTFFontString.Text) Then
-            ' Tab index 2 is hard-coded as the tool tip tab.
-            tabctrlConfig.SelectTab(2)
+            tabctrlConfig.SelectTab(IDX_TAB_TOOLTIP)
             clsCommon.ErrorMsgBox(My.Resources.MSG_ERR_TT_NOSELECT_FONT)
             lblTFFontString.Focus()
             Return False

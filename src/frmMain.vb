@@ -86,8 +86,6 @@ Public Class frmMain
 
         Select Case m.Msg
             Case WM_HOTKEY
-                ' TypeDisp 1 toggles both lines, 2 only the vertical, 3 only the horizontal; other
-                ' values do nothing.
                 Select Case CInt(m.WParam)
                     Case HOTKEY_ID_CURSOR
                         With _cnf.Item.Lines
@@ -96,12 +94,12 @@ Public Class frmMain
                             If Not .Enabled Then Exit Select
 
                             Select Case .TypeDisp
-                                Case 1
+                                Case CLINE_CROSS
                                     _v.Visible = Not _v.Visible
                                     _h.Visible = Not _h.Visible
-                                Case 2
+                                Case CLINE_VERTICAL
                                     _v.Visible = Not _v.Visible
-                                Case 3
+                                Case CLINE_HORIZONTAL
                                     _h.Visible = Not _h.Visible
                                 Case Else
                             End Select
@@ -321,15 +319,15 @@ Public Class frmMain
 
             If .Enabled Then
                 Select Case .TypeDisp
-                    Case 1
+                    Case CLINE_CROSS
                         Me.SetConfigLineCursor(.TypeBackground, .Vert, _v, .Opacity)
                         Me.SetConfigLineCursor(.TypeBackground, .Horiz, _h, .Opacity)
                         _v.Visible = True
                         _h.Visible = True
-                    Case 2
+                    Case CLINE_VERTICAL
                         Me.SetConfigLineCursor(.TypeBackground, .Vert, _v, .Opacity)
                         _v.Visible = True
-                    Case 3
+                    Case CLINE_HORIZONTAL
                         Me.SetConfigLineCursor(.TypeBackground, .Horiz, _h, .Opacity)
                         _h.Visible = True
                     Case Else
@@ -340,9 +338,9 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' tbg 1 uses a plain color and clears the image and color key. tbg 2 uses an image, with the
-    ''' key color as the background so the uncovered area shows through. Other values leave the
-    ''' appearance as it was.
+    ''' CUSAGE_NONE uses a plain color and clears the image and color key. CUSAGE_IMAGE uses an
+    ''' image, with the key color as the background so the uncovered area shows through. Other
+    ''' values leave the appearance as it was.
     ''' </summary>
     Private Sub SetConfigLineCursor(ByVal tbg As Integer, _
                                     ByVal cnf As clsConfigCursor, _
@@ -353,12 +351,12 @@ Public Class frmMain
             frm.Offset = .Offset
             frm.Weight = .Weight
             Select Case tbg
-                Case 1
+                Case CUSAGE_NONE
                     frm.BackColor = .BackColor
                     frm.BackgroundImageFile = String.Empty
                     frm.TransparencyKey = Color.Empty
                     frm.BackgroundImageRotate = False
-                Case 2
+                Case CUSAGE_IMAGE
                     frm.BackColor = .TransparencyKey
                     frm.BackgroundImageFile = .BackgroundImageFile
                     frm.TransparencyKey = .TransparencyKey
