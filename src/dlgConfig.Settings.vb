@@ -583,7 +583,7 @@ Partial Public Class dlgConfig
 
             ' Every background field is cleared first. A line that is hidden, or a background type
             ' that is not chosen, therefore keeps no colour or file from an earlier save.
-            .TypeBackground = CType(CUSAGE_NONE, Byte)
+            .TypeBackground = CUSAGE_NONE
 
             With .Vert
                 .BackColor = Color.Empty
@@ -773,18 +773,18 @@ Partial Public Class dlgConfig
                 If cboHCModi.SelectedItem Is Nothing = False Then
                     .Modifiers = DirectCast(cboHCModi.SelectedItem, UInt32)
                 Else
-                    .Modifiers = CType(0, UInt32)
+                    .Modifiers = 0
                 End If
                 If cboHCVKey.SelectedItem Is Nothing = False Then
                     .VKey = CInt(cboHCVKey.SelectedItem)
                 Else
-                    .VKey = CType(0, Integer)
+                    .VKey = 0
                 End If
 
             Else
                 ' A disabled line hot key is stored with no modifier and no key.
-                .Modifiers = CType(0, UInt32)
-                .VKey = CType(0, Integer)
+                .Modifiers = 0
+                .VKey = 0
             End If
         End With
 
@@ -794,12 +794,12 @@ Partial Public Class dlgConfig
                 If cboHTModi.SelectedItem Is Nothing = False Then
                     .Modifiers = DirectCast(cboHTModi.SelectedItem, UInt32)
                 Else
-                    .Modifiers = CType(0, UInt32)
+                    .Modifiers = 0
                 End If
                 If cboHTVKey.SelectedItem Is Nothing = False Then
                     .VKey = CInt(cboHTVKey.SelectedItem)
                 Else
-                    .VKey = CType(0, Integer)
+                    .VKey = 0
                 End If
             End If
         End With
@@ -810,12 +810,12 @@ Partial Public Class dlgConfig
                 If cboHLModi.SelectedItem Is Nothing = False Then
                     .Modifiers = DirectCast(cboHLModi.SelectedItem, UInt32)
                 Else
-                    .Modifiers = CType(0, UInt32)
+                    .Modifiers = 0
                 End If
                 If cboHLVKey.SelectedItem Is Nothing = False Then
                     .VKey = CInt(cboHLVKey.SelectedItem)
                 Else
-                    .VKey = CType(0, Integer)
+                    .VKey = 0
                 End If
             End If
         End With

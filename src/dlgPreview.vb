@@ -176,7 +176,6 @@ Public Class dlgPreview
             ' Every color in the image, as a set. Both GetPixel and FromArgb build colors from
             ' ARGB values, so equal values match as keys.
             Dim ds As New Dictionary(Of Color, Boolean)
-            ds.Clear()
             For y As Integer = 0 To _bmp.Height - 1
                 For x As Integer = 0 To _bmp.Width - 1
                     ds(_bmp.GetPixel(x, y)) = True

@@ -56,7 +56,7 @@ Public Class frmLayerTrans
                 MyBase.Opacity = 1
 
             Else
-                MyBase.Opacity = CType(Value / 100, Double)
+                MyBase.Opacity = Value / 100
             End If
 
         End Set
